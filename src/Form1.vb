@@ -86,7 +86,7 @@ Public Class Form1
         Dim nomFitxer As String
         ' The file name follows the player number, so player 1 shows tres1.png and player 2 shows
         ' tres2.png.
-        nomFitxer = Application.StartupPath & "\imatges\tres" & Jugador & ".png"
+        nomFitxer = Application.StartupPath & "/imatges/tres" & Jugador & ".png"
 
         picture.Image = Image.FromFile(nomFitxer)
 
@@ -289,7 +289,7 @@ Public Class Form1
     Private Sub PosarFitxaOrdinador(Fila As Integer, Columna As Integer)
 
         ' The computer's mark is always the player 2 image.
-        Dim nomFitxer As String = Application.StartupPath & "\imatges\tres2.png"
+        Dim nomFitxer As String = Application.StartupPath & "/imatges/tres2.png"
 
         If Fila = 1 And Columna = 1 Then
             PictureBox1.Image = Image.FromFile(nomFitxer)
