@@ -138,6 +138,9 @@ Public Class Form1
         Jugador = 1
         labelJugador.Text = Jugador
 
+        For Each caixa As PictureBox In {PictureBox1, PictureBox2, PictureBox3, PictureBox4, PictureBox5, PictureBox6, PictureBox7, PictureBox8, PictureBox9}
+            If caixa.Image IsNot Nothing Then caixa.Image.Dispose()
+        Next
         PictureBox1.Image = Nothing
         PictureBox2.Image = Nothing
         PictureBox3.Image = Nothing
